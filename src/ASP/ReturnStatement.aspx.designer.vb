@@ -2236,7 +2236,7 @@ Public Class pharmacystore_returnstatement_aspx
         ctrl.ID = "DivPendingList"
         ctrl.Visible = False
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "LGBorder LGShadow")
-        CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 82%; position: absolute; margin-left: 10%; margin-top: -500px;" & vbCrLf & "                            margin-left: 8%;")
+        CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 82%; position: absolute; margin-top: -500px;" & vbCrLf & "                            margin-left: 8%;")
         Dim parser As IParserAccessor = CType(ctrl, IParserAccessor)
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(65349, 325, True))
         Dim creditNoteCloseButton As ImageButton = Me.__BuildControlBtnCreditNoteClose()
