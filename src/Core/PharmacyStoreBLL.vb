@@ -7,7 +7,7 @@ Namespace Cylaza.Sysatro.CAS.Core
 
         ' The columns of the item grid (RptMed), from PENDINGRETURNLINES (L) or RETURNSTATEMENTDETAIL (L).
         Private Const ItemGridColumns As String =
-            "CASE {0} WHEN 'R' THEN 'Purchase Return' ELSE 'Expiry Return' END AS TypeString, {0} AS TypeChar, " &
+            "SELECT CASE {0} WHEN 'R' THEN 'Purchase Return' ELSE 'Expiry Return' END AS TypeString, {0} AS TypeChar, " &
             "ROW_NUMBER() OVER (ORDER BY {1}) AS RowNum, {2} AS DocNo, {3} AS DocSlno, {4} AS ItDocType, I.ITC_DESC AS ItName, " &
             "L.IT_CODE AS ItCode, {5} AS ItSlno, {6} AS CrItSlno, {7} AS ItDocNo, I.ITN_STRIP AS ItnStrip, I.ITN_PACK AS ItnPack, " &
             "{8} AS PendingQty, {9} AS CrnQty, {10} AS RpnQty, {11} AS RjnQty, L.ITC_BATCHNO AS BatchNo, " &
