@@ -1378,6 +1378,10 @@ Public Class pharmacystore_returnstatement_aspx
         parser.AddParsedSubObject(boxItem)
         Dim packItem As ListItem = Me.__BuildControl__control70()
         parser.AddParsedSubObject(packItem)
+        ' Mono's HtmlSelect drops its items when the repeater item binds: they bind back from this list.
+        ctrl.DataSource = New ListItem() {noItem, boxItem, packItem}
+        ctrl.DataTextField = "Text"
+        ctrl.DataValueField = "Value"
         Return ctrl
     End Function
 
@@ -1603,6 +1607,10 @@ Public Class pharmacystore_returnstatement_aspx
         parser.AddParsedSubObject(boxItem)
         Dim packItem As ListItem = Me.__BuildControl__control86()
         parser.AddParsedSubObject(packItem)
+        ' Mono's HtmlSelect drops its items when the repeater item binds: they bind back from this list.
+        ctrl.DataSource = New ListItem() {noItem, boxItem, packItem}
+        ctrl.DataTextField = "Text"
+        ctrl.DataValueField = "Value"
         Return ctrl
     End Function
 
