@@ -12,7 +12,7 @@ Namespace Cylaza.Sysatro.CAS.Core
             "L.IT_CODE AS ItCode, {5} AS ItSlno, {6} AS CrItSlno, {7} AS ItDocNo, I.ITN_STRIP AS ItnStrip, I.ITN_PACK AS ItnPack, " &
             "{8} AS PendingQty, {9} AS CrnQty, {10} AS RpnQty, {11} AS RjnQty, L.ITC_BATCHNO AS BatchNo, " &
             "TO_CHAR(L.ITD_EXPDATE, 'DD/MM/YYYY') AS PcdExpDate, L.PDN_TAXAMT AS TaxAmount, L.TX_CODE AS TaxCode, T.TXC_DESC AS TaxDesc, " &
-            "L.PDN_TAXPER AS TaxPercent, L.ITC_PURTYPE AS PurchType, L.PDN_RATE AS PdnRate, L.PDN_RATE * L.PDN_QTY + L.PDN_TAXAMT AS RpAmount, " &
+            "L.PDN_TAXPER AS TaxPercent, L.ITC_PURTYPE AS PurchType, L.PDN_RATE AS PdnRate, (L.PDN_RATE * L.PDN_QTY + L.PDN_TAXAMT)::NUMERIC(12, 2) AS RpAmount, " &
             "L.ITN_ORIGINALMRP AS ItnOriginalMrp, L.ITN_MRP AS ItnMrp, L.ITC_MRPTYPE AS MrpType, L.PRC_RETTYPE AS prc_rettype, " &
             "L.PDN_QTY AS Qty, L.PDN_BARCODE AS PdnBarCode " &
             "FROM {12} L JOIN ITEMS I ON I.IT_CODE = L.IT_CODE LEFT JOIN TAXES T ON T.TX_CODE = L.TX_CODE "
