@@ -49,6 +49,7 @@ setsid fastcgi-mono-server4 /applications=/:"$ROOT/src" /socket=tcp:127.0.0.1:$F
 echo $! > "$STATE/fastcgi.pid"
 mkdir -p "$STATE/nginx"
 cat > "$STATE/nginx.conf" <<EOF
+user root;
 pid $STATE/nginx.pid;
 error_log $STATE/nginx-error.log;
 events {}
