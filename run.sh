@@ -11,13 +11,15 @@ FASTCGI_PORT=${FASTCGI_PORT:-9000}
 DB_PORT=$(grep -o 'Port=[0-9]*' "$ROOT/src/web.config" | cut -d= -f2)
 STATE=${STATE_DIR:-/tmp/returnstatement-run}
 mkdir -p "$STATE"
+PGBIN=$(ls -d /usr/lib/postgresql/*/bin 2>/dev/null | tail -1)
+pg() { (cd / && su postgres -s /bin/sh -c "$*"); }
 
 # Stop what an earlier run of this script started, by the pids it kept.
 for name in nginx fastcgi; do
     if [ -f "$STATE/$name.pid" ]; then kill "$(cat "$STATE/$name.pid")" 2>/dev/null || true; rm -f "$STATE/$name.pid"; fi
 done
 if [ -f "$STATE/pgdata" ] && [ -d "$(cat "$STATE/pgdata")" ]; then
-    su postgres -s /bin/sh -c "$(ls -d /usr/lib/postgresql/*/bin | tail -1)/pg_ctl -D '$(cat "$STATE/pgdata")' -m fast stop" >/dev/null 2>&1 || true
+    pg "$PGBIN/pg_ctl -D '$(cat "$STATE/pgdata")' -m fast stop" >/dev/null 2>&1 || true
     rm -rf "$(cat "$STATE/pgdata")"
 fi
 
@@ -36,8 +38,8 @@ PGBIN=$(ls -d /usr/lib/postgresql/*/bin | tail -1)
 PGDATA=$(mktemp -d /tmp/returnstatement-pg.XXXXXX)
 echo "$PGDATA" > "$STATE/pgdata"
 chown postgres "$PGDATA"
-su postgres -s /bin/sh -c "$PGBIN/initdb -D '$PGDATA' -A trust -U postgres" >/dev/null
-su postgres -s /bin/sh -c "$PGBIN/pg_ctl -D '$PGDATA' -l '$PGDATA/server.log' -w -o \"-p $DB_PORT -k '$PGDATA' -c listen_addresses=127.0.0.1\" start" >/dev/null
+pg "$PGBIN/initdb -D '$PGDATA' -A trust -U postgres" >/dev/null
+pg "$PGBIN/pg_ctl -D '$PGDATA' -l '$PGDATA/server.log' -w -o \"-p $DB_PORT -k '$PGDATA' -c listen_addresses=127.0.0.1\" start" >/dev/null
 PSQL="$PGBIN/psql -h 127.0.0.1 -p $DB_PORT -U postgres -v ON_ERROR_STOP=1 -q"
 $PSQL -c "CREATE DATABASE pharmacystore" postgres
 $PSQL -f "$ROOT/src/Database/schema.sql" pharmacystore
@@ -89,7 +91,7 @@ if [ "$MODE" = test ]; then
             dotnet test "$ROOT/tests/Tests.vbproj" -nologo || status=$?
     fi
     kill "$(cat "$STATE/nginx.pid")" "$(cat "$STATE/fastcgi.pid")" 2>/dev/null || true
-    su postgres -s /bin/sh -c "$PGBIN/pg_ctl -D '$PGDATA' -m fast stop" >/dev/null
+    pg "$PGBIN/pg_ctl -D '$PGDATA' -m fast stop" >/dev/null
     rm -rf "$PGDATA" "$STATE/nginx.pid" "$STATE/fastcgi.pid"
     exit $status
 fi
