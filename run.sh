@@ -11,17 +11,6 @@ FASTCGI_PORT=${FASTCGI_PORT:-9000}
 DB_PORT=$(grep -o 'Port=[0-9]*' "$ROOT/src/web.config" | cut -d= -f2)
 STATE=${STATE_DIR:-/tmp/returnstatement-run}
 mkdir -p "$STATE"
-PGBIN=$(ls -d /usr/lib/postgresql/*/bin 2>/dev/null | tail -1)
-pg() { (cd / && su postgres -s /bin/sh -c "$*"); }
-
-# Stop what an earlier run of this script started, by the pids it kept.
-for name in nginx fastcgi; do
-    if [ -f "$STATE/$name.pid" ]; then kill "$(cat "$STATE/$name.pid")" 2>/dev/null || true; rm -f "$STATE/$name.pid"; fi
-done
-if [ -f "$STATE/pgdata" ] && [ -d "$(cat "$STATE/pgdata")" ]; then
-    pg "$PGBIN/pg_ctl -D '$(cat "$STATE/pgdata")' -m fast stop" >/dev/null 2>&1 || true
-    rm -rf "$(cat "$STATE/pgdata")"
-fi
 
 # Install.
 PACKAGES="mono-devel mono-fastcgi-server4 nginx-light postgresql"
@@ -29,12 +18,25 @@ if ! dpkg -s $PACKAGES >/dev/null 2>&1; then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $PACKAGES >/dev/null
 fi
+PGBIN=$(ls -d /usr/lib/postgresql/*/bin | tail -1)
+pg() { (cd / && su postgres -s /bin/sh -c "$*"); }
+
+# Stops what a run of this script started, by the pids and the database folder it kept.
+stop_started() {
+    for name in nginx fastcgi; do
+        if [ -f "$STATE/$name.pid" ]; then kill "$(cat "$STATE/$name.pid")" 2>/dev/null || true; rm -f "$STATE/$name.pid"; fi
+    done
+    if [ -f "$STATE/pgdata" ] && [ -d "$(cat "$STATE/pgdata")" ]; then
+        pg "$PGBIN/pg_ctl -D '$(cat "$STATE/pgdata")' -m fast stop" >/dev/null 2>&1 || true
+        rm -rf "$(cat "$STATE/pgdata")"
+    fi
+}
+stop_started
 
 # Build (restores NuGet and npm packages).
 dotnet build "$ROOT/stubs/Stubs.vbproj" -nologo -v:q
 
 # PostgreSQL in a fresh folder that the postgres user can reach.
-PGBIN=$(ls -d /usr/lib/postgresql/*/bin | tail -1)
 PGDATA=$(mktemp -d /tmp/returnstatement-pg.XXXXXX)
 echo "$PGDATA" > "$STATE/pgdata"
 chown postgres "$PGDATA"
@@ -90,9 +92,7 @@ if [ "$MODE" = test ]; then
         SITE_URL="http://127.0.0.1:$SITE_PORT/" DB_CONNECTION="Host=127.0.0.1;Port=$DB_PORT;Database=pharmacystore;Username=postgres" \
             dotnet test "$ROOT/tests/Tests.vbproj" -nologo || status=$?
     fi
-    kill "$(cat "$STATE/nginx.pid")" "$(cat "$STATE/fastcgi.pid")" 2>/dev/null || true
-    pg "$PGBIN/pg_ctl -D '$PGDATA' -m fast stop" >/dev/null
-    rm -rf "$PGDATA" "$STATE/nginx.pid" "$STATE/fastcgi.pid"
+    stop_started
     exit $status
 fi
 echo "Site running: sign in at http://127.0.0.1:$SITE_PORT/Login.aspx"
