@@ -8,15 +8,20 @@ Public Class JobTests
     ' Takes the supplier's pending returns, enters 4 CN units on line 1 and 1 replaced unit on line 2 with the fixture's
     ' charge of 5.00, and saves: the screen as Save leaves it.
     Friend Shared Function SaveStatement(f As Fixture) As Site
-        Return New Site(f.Store).Open().TakePending(f.Supplier).PostBack("btnSave", New Dictionary(Of String, String) From {
-            {"txtRefNo", "INV" & f.Id}, {"RptMed$ctl01$txtCNQuantity", "4"}, {"RptMed$ctl02$txtReplacedQuantity", "1"},
-            {"txtCNAmount", "89.60"}, {"txtReplacedAmount", "56.00"}, {"txtRejectedAmount", "0.00"},
-            {"hidChargesCode", f.Charge}, {"hidOtherChargesType", "A"}, {"txtOtherAMount", "5.00"}})
+        Return New Site(f.Store).Open().TakePending(f.Supplier).PostBack("btnSave", Fields(
+            "txtRefNo", "INV" & f.Id, "RptMed$ctl01$txtCNQuantity", "4", "RptMed$ctl02$txtReplacedQuantity", "1",
+            "txtCNAmount", "89.60", "txtReplacedAmount", "56.00", "txtRejectedAmount", "0.00",
+            "hidChargesCode", f.Charge, "hidOtherChargesType", "A", "txtOtherAMount", "5.00"))
+    End Function
+
+    ' Lists the statements of Doc # 1.
+    Friend Shared Function ListDocOne(site As Site) As Site
+        Return site.PostBack("BtnView").PostBack("BtnSearchList", Fields("txtSearchDate", "", "txSearchtDocNo", "1"))
     End Function
 
     ' Lists the statements of Doc # 1 and opens the fixture's.
     Friend Shared Function OpenSaved(site As Site, f As Fixture) As Site
-        site.PostBack("BtnView").PostBack("BtnSearchList", New Dictionary(Of String, String) From {{"txtSearchDate", ""}, {"txSearchtDocNo", "1"}})
+        ListDocOne(site)
         Return site.PostBack(Regex.Match(site.Html, f.SupplierName & ".*?name=""(RptSearchList\$ctl\d+\$btnedit)""", RegexOptions.Singleline).Groups(1).Value)
     End Function
 
@@ -67,7 +72,7 @@ Public Class JobTests
     <Fact>
     Public Sub J05_Pending_ListsTheSuppliersDocumentsWithUnitsPending()
         Dim f As New Fixture
-        Dim site = New Site(f.Store).Open().PostBack("btnPending", New Dictionary(Of String, String) From {{"hidSupplier", f.Supplier}, {"txtSupplier", f.SupplierName}})
+        Dim site = New Site(f.Store).Open().PostBack("btnPending", Fields("hidSupplier", f.Supplier, "txtSupplier", f.SupplierName))
         Assert.Matches("Purchase Return\s*<input[^>]*PCC_SLNO[^>]*/>\s*<input[^>]*PRC_SLNO[^>]*value=""\d+""[^>]*/>\s*</td>\s*<td>\s*501\s*</td>\s*<td>\s*" & Today & "\s*</td>\s*<td[^>]*>\s*14.00", site.Html)
         Assert.Matches("Expiry Return\s*<input[^>]*PCC_SLNO[^>]*value=""\d+""[^>]*/>\s*<input[^>]*PRC_SLNO[^>]*/>\s*</td>\s*<td>\s*601\s*</td>\s*<td>\s*" & Today & "\s*</td>\s*<td[^>]*>\s*3.00", site.Html)
         Assert.Contains("DataTable();", site.Html)
@@ -103,7 +108,7 @@ Public Class JobTests
         Assert.Equal("30.00", site.Value("RptBatch$ctl01$txtMrp"))
         Assert.Equal("1", site.Value("HidKeyEdit"))
         Assert.Matches("<tr id=""RptMed_ctl01_RptRow[^""]*"" class=""RowStyle"" style=""background-color: ?#F3D8B7", site.Html)
-        site.PostBack("RptMed$ctl02$btnEditRow", New Dictionary(Of String, String) From {{"RptBatch$ctl01$txtBatch", "CHANGED"}})
+        site.PostBack("RptMed$ctl02$btnEditRow", Fields("RptBatch$ctl01$txtBatch", "CHANGED"))
         Assert.Equal("CHANGED", site.Value("RptMed$ctl01$hidBatchNo"))
         Assert.Equal("BB1", site.Value("RptBatch$ctl01$txtBatch"))
     End Sub
@@ -112,8 +117,8 @@ Public Class JobTests
     Public Sub J08_UpdateBatch_WritesTheBatchGridBackIntoTheOpenLine()
         Dim f As New Fixture
         Dim site = New Site(f.Store).Open().TakePending(f.Supplier).PostBack("RptMed$ctl01$btnEditRow")
-        site.PostBack("BtnAddBatch", New Dictionary(Of String, String) From {{"RptBatch$ctl01$txtBatch", "NB1"}, {"RptBatch$ctl01$txtExpDate", "15/06/2031"},
-                      {"RptBatch$ctl01$CmbPurType", "B"}, {"RptBatch$ctl01$txtMrp", "35"}, {"RptBatch$ctl01$hidTaxid", f.Tax}})
+        site.PostBack("BtnAddBatch", Fields("RptBatch$ctl01$txtBatch", "NB1", "RptBatch$ctl01$txtExpDate", "15/06/2031",
+                      "RptBatch$ctl01$CmbPurType", "B", "RptBatch$ctl01$txtMrp", "35", "RptBatch$ctl01$hidTaxid", f.Tax))
         Assert.Equal("NB1", site.Value("RptMed$ctl01$hidBatchNo"))
         Assert.Equal("15/06/2031", site.Value("RptMed$ctl01$hidExpDate"))
         Assert.Equal("B", site.Value("RptMed$ctl01$hidPurType"))
@@ -173,7 +178,7 @@ Public Class JobTests
         Assert.Equal("Info:Data deleted", site.Messages())
         Assert.Equal("Y", f.Scalar("SELECT CRC_CANCEL FROM RETURNSTATEMENT WHERE ST_CODE = @s"))
         Assert.Equal(10D, f.Pending("A", "BA1"))
-        site.PostBack("BtnView").PostBack("BtnSearchList", New Dictionary(Of String, String) From {{"txtSearchDate", ""}, {"txSearchtDocNo", "1"}})
+        ListDocOne(site)
         Assert.Matches(f.SupplierName & "(?:(?!</tr>).)*Cancelled\s*</td>\s*<td>\s*<input[^>]*hidCancelStatus[^>]*value=""Y""[^>]*/>\s*</td>", New Regex("\r?\n").Replace(site.Html, " "))
         Assert.Equal("Warning:Item not found for delete", New Site(f.Store).Open().PostBack("btnTempDelete").Messages())
     End Sub

@@ -1,14 +1,6 @@
 ' The rules and the error paths that the jobs rest on.
 Public Class RuleTests
 
-    Private Shared Function Fields(ParamArray pairs() As String) As Dictionary(Of String, String)
-        Dim result As New Dictionary(Of String, String)
-        For i As Integer = 0 To pairs.Length - 1 Step 2
-            result(pairs(i)) = pairs(i + 1)
-        Next
-        Return result
-    End Function
-
     <Fact>
     Public Sub WithoutSession_ThePageSendsToSignInAndLookupsExpire()
         Dim site = New Site().Open()

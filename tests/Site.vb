@@ -3,6 +3,17 @@ Imports System.Net.Http
 Imports System.Text.RegularExpressions
 Imports Npgsql
 
+' Form fields from name, value pairs.
+Public Module FormFields
+    Public Function Fields(ParamArray pairs() As String) As Dictionary(Of String, String)
+        Dim result As New Dictionary(Of String, String)
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            result(pairs(i)) = pairs(i + 1)
+        Next
+        Return result
+    End Function
+End Module
+
 ' A browser's session on the running site: it signs in through the stand-in, opens the screen and
 ' posts the form back with __EVENTTARGET (or an image button's .x/.y), as a full postback does.
 Public Class Site
@@ -92,7 +103,7 @@ Public Class Site
 
     ' Picks the supplier, lists its pending returns, ticks them all and takes them into the item grid.
     Public Function TakePending(supplier As String) As Site
-        PostBack("btnPending", New Dictionary(Of String, String) From {{"hidSupplier", supplier}, {"txtSupplier", supplier}})
+        PostBack("btnPending", Fields("hidSupplier", supplier, "txtSupplier", supplier))
         Dim ticks = Form.Keys.Where(Function(k) k.StartsWith("rptPendingPO$") AndAlso k.EndsWith("$hidPRC_SLNO")).ToDictionary(Function(k) k.Replace("$hidPRC_SLNO", "$chkAddPO"), Function(k) "on")
         Return PostBack("btnOk", ticks)
     End Function
