@@ -121,7 +121,7 @@ Public Class PharmacyStore_ReturnStatement
                         If dsList.Rows.Count > 0 Then
                             strHTML.AppendLine("<Ul style='white-space: nowrap;'>")
                             For Each dr As DataRow In dsList.Rows
-                                strHTML.AppendLine("<li><a href='javascript:void(0)' onclick=" & """" & "javascript:InsertSupplier('" & StrConv(dr("SUC_NAME"), VbStrConv.ProperCase) & "','" & dr("SU_CODE") & "');" & """" & ">" & HighlightFilter(StrConv(dr("SUC_NAME"), VbStrConv.ProperCase), paramData("sFilter")) & "</a></li>")
+                                strHTML.AppendLine("<li><a href='javascript:void(0)' onclick=" & """" & "javascript:InsertSupplier('" & ScriptArg(StrConv(dr("SUC_NAME"), VbStrConv.ProperCase)) & "','" & dr("SU_CODE") & "');" & """" & ">" & HighlightFilter(StrConv(dr("SUC_NAME"), VbStrConv.ProperCase), paramData("sFilter")) & "</a></li>")
                             Next
                             strHTML.AppendLine("</Ul>")
                         Else
@@ -136,7 +136,7 @@ Public Class PharmacyStore_ReturnStatement
                         If dsList.Rows.Count > 0 Then
                             strHTML.AppendLine("<Ul style='white-space: nowrap;'>")
                             For Each dr As DataRow In dsList.Rows
-                                strHTML.AppendLine("<li><a href='javascript:void(0)' onclick=" & """" & "javascript:InsertManufacturer('" & StrConv(dr("MFC_DESC"), VbStrConv.ProperCase) & "','" & dr("MF_CODE") & "');" & """" & ">" & HighlightFilter(StrConv(dr("MFC_DESC"), VbStrConv.ProperCase), paramData("sFilter")) & "</a></li>")
+                                strHTML.AppendLine("<li><a href='javascript:void(0)' onclick=" & """" & "javascript:InsertManufacturer('" & ScriptArg(StrConv(dr("MFC_DESC"), VbStrConv.ProperCase)) & "','" & dr("MF_CODE") & "');" & """" & ">" & HighlightFilter(StrConv(dr("MFC_DESC"), VbStrConv.ProperCase), paramData("sFilter")) & "</a></li>")
                             Next
                             strHTML.AppendLine("</Ul>")
                         Else
@@ -158,7 +158,7 @@ Public Class PharmacyStore_ReturnStatement
                             strHTML.AppendLine("<Ul>")
                         End If
                         For Each dr As DataRow In dsList.Rows
-                            strHTML.AppendLine("<li><a style=" & """" & "width:60%; float:left" & """" & " href='javascript:void(0)' onclick=" & """" & "javascript:SelectMedicine('" & dr("ITC_DESC").ToString().Replace("'", "\'") & "','" & HttpContext.Current.Server.UrlEncode(dr("IT_CODE")) & "', '" & dr("ITC_ALIAS") & "', '" & dr("MCC_ALIAS") & "','" & HttpContext.Current.Server.UrlEncode(dr("MC_CODE")) & "','" & dr("ITN_QOH") & "','" & dr("itc_purtype") & "','" & dr("itn_lprate") & "','" & dr("ITN_ORIGINALMRP") & "','" & dr("UNC_ALIAS") & "','" & dr("UN_CODE") & "','" & dr("MFC_DESC") & "' ,'" & dr("itc_fretype") & "','" & dr("MCC_STOCKABLE") & "','" & dr("MCC_BATCHRQD") & "','" & dr("ITC_MRPTYPE") & "','" & dr("ITC_PURTYPE") & "','" & dr("ITC_FRETYPE") & "','" & dr("ITN_MRP") & "','" & dr("ITN_LPRATE") & "','" & dr("mf_code") & "' );" & """" & ">" & HighlightFilter(dr("ITC_DESC").ToString(), paramData("sFilter")) & "</a><i>" & dr("MCC_ALIAS").ToString() & "</i><div class=""Clear""></div> </li>")
+                            strHTML.AppendLine("<li><a style=" & """" & "width:60%; float:left" & """" & " href='javascript:void(0)' onclick=" & """" & "javascript:SelectMedicine('" & ScriptArg(dr("ITC_DESC")) & "','" & HttpContext.Current.Server.UrlEncode(dr("IT_CODE")) & "', '" & dr("ITC_ALIAS") & "', '" & dr("MCC_ALIAS") & "','" & HttpContext.Current.Server.UrlEncode(dr("MC_CODE")) & "','" & dr("ITN_QOH") & "','" & dr("itc_purtype") & "','" & dr("itn_lprate") & "','" & dr("ITN_ORIGINALMRP") & "','" & dr("UNC_ALIAS") & "','" & dr("UN_CODE") & "','" & ScriptArg(dr("MFC_DESC")) & "' ,'" & dr("itc_fretype") & "','" & dr("MCC_STOCKABLE") & "','" & dr("MCC_BATCHRQD") & "','" & dr("ITC_MRPTYPE") & "','" & dr("ITC_PURTYPE") & "','" & dr("ITC_FRETYPE") & "','" & dr("ITN_MRP") & "','" & dr("ITN_LPRATE") & "','" & dr("mf_code") & "' );" & """" & ">" & HighlightFilter(dr("ITC_DESC").ToString(), paramData("sFilter")) & "</a><i>" & dr("MCC_ALIAS").ToString() & "</i><div class=""Clear""></div> </li>")
                         Next
                         If dsList.Rows.Count > 0 Then
                             strHTML.AppendLine("</Ul>")
@@ -178,7 +178,7 @@ Public Class PharmacyStore_ReturnStatement
                             strHTML.AppendLine("<Ul>")
                         End If
                         For Each dr As DataRow In dsList.Rows
-                            strHTML.AppendLine("<li><a style=" & """" & "width:60%; float:left" & """" & " href='javascript:void(0)' onclick=" & """" & "javascript:SelectMedicineCode('" & dr("ITC_DESC").ToString().Replace("'", "\'") & "','" & HttpContext.Current.Server.UrlEncode(dr("IT_CODE")) & "', '" & dr("ITC_ALIAS") & "', '" & dr("MCC_ALIAS") & "','" & HttpContext.Current.Server.UrlEncode(dr("MC_CODE")) & "','" & dr("ITN_QOH") & "','" & dr("itc_purtype") & "','" & dr("itn_lprate") & "','" & dr("ITN_ORIGINALMRP") & "','" & dr("UNC_ALIAS") & "','" & dr("UN_CODE") & "','" & dr("MFC_DESC") & "' ,'" & dr("itc_fretype") & "','" & dr("MCC_STOCKABLE") & "','" & dr("MCC_BATCHRQD") & "','" & dr("ITC_MRPTYPE") & "','" & dr("ITC_PURTYPE") & "','" & dr("ITC_FRETYPE") & "','" & dr("ITN_MRP") & "','" & dr("ITN_LPRATE") & "' );" & """" & ">" & HighlightFilter(dr("ITC_ALIAS").ToString(), paramData("sFilter")) & "</a><i>" & dr("MCC_ALIAS").ToString() & "</i> <i style=" & """" & "padding-left:10px; float:right" & """" & "> " & dr("ITN_QOH").ToString() & "</i><div class=""Clear""></div> </li>")
+                            strHTML.AppendLine("<li><a style=" & """" & "width:60%; float:left" & """" & " href='javascript:void(0)' onclick=" & """" & "javascript:SelectMedicineCode('" & ScriptArg(dr("ITC_DESC")) & "','" & HttpContext.Current.Server.UrlEncode(dr("IT_CODE")) & "', '" & dr("ITC_ALIAS") & "', '" & dr("MCC_ALIAS") & "','" & HttpContext.Current.Server.UrlEncode(dr("MC_CODE")) & "','" & dr("ITN_QOH") & "','" & dr("itc_purtype") & "','" & dr("itn_lprate") & "','" & dr("ITN_ORIGINALMRP") & "','" & dr("UNC_ALIAS") & "','" & dr("UN_CODE") & "','" & ScriptArg(dr("MFC_DESC")) & "' ,'" & dr("itc_fretype") & "','" & dr("MCC_STOCKABLE") & "','" & dr("MCC_BATCHRQD") & "','" & dr("ITC_MRPTYPE") & "','" & dr("ITC_PURTYPE") & "','" & dr("ITC_FRETYPE") & "','" & dr("ITN_MRP") & "','" & dr("ITN_LPRATE") & "' );" & """" & ">" & HighlightFilter(dr("ITC_ALIAS").ToString(), paramData("sFilter")) & "</a><i>" & dr("MCC_ALIAS").ToString() & "</i> <i style=" & """" & "padding-left:10px; float:right" & """" & "> " & dr("ITN_QOH").ToString() & "</i><div class=""Clear""></div> </li>")
                         Next
                         If dsList.Rows.Count > 0 Then
                             strHTML.AppendLine("</Ul>")
@@ -190,7 +190,7 @@ Public Class PharmacyStore_ReturnStatement
                         If dsList.Rows.Count > 0 Then
                             strHTML.AppendLine("<Ul style='white-space: nowrap;'>")
                             For Each dr As DataRow In dsList.Rows
-                                strHTML.AppendLine("<li title='" & StrConv(dr("TXC_DESC"), VbStrConv.ProperCase) & "'><a href='javascript:void(0)' onclick=" & """" & "javascript:InsertTaxes('" & StrConv(dr("TXC_DESC"), VbStrConv.ProperCase) & "','" & dr("TX_CODE") & "','" & paramData("CtrlId") & "','" & dr("TXN_PURPER") & "','" & dr("TXN_MRPPER") & "','" & dr("TXC_FREEQTYTAX") & "','" & dr("TXN_SALPER") & "');" & """" & ">" & HighlightFilter(IIf(Len(dr("TXC_DESC")) > 15, Left(StrConv(Trim(dr("TXC_DESC")), VbStrConv.ProperCase), 12) & "...", StrConv(Trim(dr("TXC_DESC")), VbStrConv.ProperCase)), paramData("sFilter")) & "</a></li>")
+                                strHTML.AppendLine("<li title='" & HttpUtility.HtmlAttributeEncode(StrConv(dr("TXC_DESC"), VbStrConv.ProperCase)) & "'><a href='javascript:void(0)' onclick=" & """" & "javascript:InsertTaxes('" & ScriptArg(StrConv(dr("TXC_DESC"), VbStrConv.ProperCase)) & "','" & dr("TX_CODE") & "','" & ScriptArg(paramData("CtrlId")) & "','" & dr("TXN_PURPER") & "','" & dr("TXN_MRPPER") & "','" & dr("TXC_FREEQTYTAX") & "','" & dr("TXN_SALPER") & "');" & """" & ">" & HighlightFilter(IIf(Len(dr("TXC_DESC")) > 15, Left(StrConv(Trim(dr("TXC_DESC")), VbStrConv.ProperCase), 12) & "...", StrConv(Trim(dr("TXC_DESC")), VbStrConv.ProperCase)), paramData("sFilter")) & "</a></li>")
                             Next
                             strHTML.AppendLine("</Ul>")
                         Else
@@ -211,7 +211,12 @@ Public Class PharmacyStore_ReturnStatement
     End Function
 
     Private Shared Function HighlightFilter(ByVal text As String, ByVal filter As String) As String
-        Return Regex.Replace(text, Regex.Escape(filter), "<span style='color:red'>" & HttpUtility.HtmlEncode(filter).Replace("$", "$$") & "</span>", RegexOptions.IgnoreCase)
+        Return String.Join("<span style='color:red'>" & HttpUtility.HtmlEncode(filter) & "</span>", Regex.Split(text, Regex.Escape(filter), RegexOptions.IgnoreCase).Select(Function(part) HttpUtility.HtmlEncode(part)))
+    End Function
+
+    ' A value for a quoted script argument inside a double-quoted onclick attribute.
+    Private Shared Function ScriptArg(ByVal value As Object) As String
+        Return HttpUtility.HtmlAttributeEncode(HttpUtility.JavaScriptStringEncode(Convert.ToString(value)))
     End Function
 
     Protected Sub btnSave_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.ServerClick
@@ -231,7 +236,7 @@ Public Class PharmacyStore_ReturnStatement
         Dim cgstpos As Double
 
         Try
-            BatchUpdate()
+            If BatchUpdate() = False AndAlso RptBatch.Items.Count > 0 Then Exit Sub
 
             If hidSupplier.Value.Trim.Length <= 0 Or txtSupplier.Value.Trim.Length <= 0 Then
                 _genFun.RunScript(Me, "ShowError('Warning','Supplier cannot be blank ');", True)
@@ -460,7 +465,7 @@ Public Class PharmacyStore_ReturnStatement
         If IsDBNull(Val) = True Then
             RetVal = FormatNumber(0, Convert.ToInt32(objStoreParameter.HON_INVENTORYDECIMAL), TriState.UseDefault, TriState.UseDefault, TriState.False)
         Else
-            RetVal = FormatNumber(CType(Val, Integer), Convert.ToInt32(objStoreParameter.HON_INVENTORYDECIMAL), TriState.UseDefault, TriState.UseDefault, TriState.False)
+            RetVal = FormatNumber(CType(Val, Decimal), Convert.ToInt32(objStoreParameter.HON_INVENTORYDECIMAL), TriState.UseDefault, TriState.UseDefault, TriState.False)
         End If
         Return RetVal
     End Function
@@ -474,7 +479,7 @@ Public Class PharmacyStore_ReturnStatement
         If IsDBNull(Val) = True Then
             RetVal = FormatNumber(0, CType(objStoreParameter.PSN_GRNQTYDECIMAL, Integer), TriState.UseDefault, TriState.UseDefault, TriState.False)
         Else
-            RetVal = FormatNumber(CType(Val, Integer), CType(objStoreParameter.PSN_GRNQTYDECIMAL, Integer), TriState.UseDefault, TriState.UseDefault, TriState.False)
+            RetVal = FormatNumber(CType(Val, Decimal), CType(objStoreParameter.PSN_GRNQTYDECIMAL, Integer), TriState.UseDefault, TriState.UseDefault, TriState.False)
         End If
         Return RetVal
     End Function
@@ -489,7 +494,7 @@ Public Class PharmacyStore_ReturnStatement
         If IsDBNull(Val) = True Then
             RetVal = FormatNumber(0, 2, TriState.UseDefault, TriState.UseDefault, TriState.False)
         Else
-            RetVal = FormatNumber(CType(Val, Integer), 2, TriState.UseDefault, TriState.UseDefault, TriState.False)
+            RetVal = FormatNumber(CType(Val, Decimal), 2, TriState.UseDefault, TriState.UseDefault, TriState.False)
         End If
         Return RetVal
     End Function

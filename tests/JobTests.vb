@@ -44,6 +44,9 @@ Public Class JobTests
         Assert.Contains("InsertSupplier('Supplier " & f.Id & "','" & f.Supplier & "');", html)
         Assert.Contains("InsertSupplier('Igst Supplier " & f.Id & "','" & f.IgstSupplier & "');", html)
         Assert.Contains("Sup<span style='color:red'>plier " & f.Id & "</span>", html)
+        f.Execute("INSERT INTO SUPPLIER VALUES ('Q' || @id, 'O''NEIL ' || @n, 'N', @s)")
+        html = New Site(f.Store).Open().LoadAjax("""Type"":""Supplier"",""sFilter"":""o'neil""")
+        Assert.Contains("InsertSupplier('O\u0027neil Supplier " & f.Id & "','Q" & f.Id & "');", html)
         Assert.Contains("No Data Found", New Site(New Fixture().Store).Open().LoadAjax("""Type"":""Supplier"",""sFilter"":""plier " & f.Id & """"))
     End Sub
 

@@ -63,6 +63,8 @@ Public Class RuleTests
         Assert.Contains("Warning:Ref # cannot be blank", site.PostBack("btnSave", Fields("txtSupplier", f.SupplierName, "txtRefNo", "")).Messages())
         Assert.Contains("Warning:Invalid Ref Date", site.PostBack("btnSave", Fields("txtRefNo", "R1", "txtRefDate", "30/02/2026")).Messages())
         Assert.Contains("Warning:No item found for save", site.PostBack("btnSave", Fields("txtRefDate", "01/02/2026")).Messages())
+        site.PostBack("RptMed$ctl01$btnEditRow")
+        Assert.Contains("Warning:Invalid date", site.PostBack("btnSave", Fields("RptMed$ctl01$txtCNQuantity", "1", "RptBatch$ctl01$txtExpDate", "31/02/2030")).Messages())
         Assert.Equal("0", f.Scalar("SELECT COUNT(*) FROM RETURNSTATEMENT WHERE ST_CODE = @s"))
     End Sub
 

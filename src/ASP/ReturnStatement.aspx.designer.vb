@@ -616,7 +616,7 @@ Public Class pharmacystore_returnstatement_aspx
     Public Sub __DataBind__control26(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-        target.SetDataBoundString(0, Convert.ToString(container.DataItem("ItName"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("ItName"), CultureInfo.CurrentCulture)))
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -2160,8 +2160,8 @@ Public Class pharmacystore_returnstatement_aspx
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
         target.SetDataBoundString(0, Convert.ToString(container.DataItem("cR_NO"), CultureInfo.CurrentCulture))
-        target.SetDataBoundString(1, Convert.ToString(container.DataItem("SUC_NAME"), CultureInfo.CurrentCulture))
-        target.SetDataBoundString(2, Convert.ToString(container.DataItem("CRC_BILLNO"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("SUC_NAME"), CultureInfo.CurrentCulture)))
+        target.SetDataBoundString(2, HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("CRC_BILLNO"), CultureInfo.CurrentCulture)))
         target.SetDataBoundString(3, Convert.ToString(CDate(container.DataItem("CRD_BILLDT")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), CultureInfo.CurrentCulture))
         target.SetDataBoundString(4, Convert.ToString(container.DataItem("CRN_CRAMT"), CultureInfo.CurrentCulture))
         target.SetDataBoundString(5, Convert.ToString(container.DataItem("CRN_REPAMT"), CultureInfo.CurrentCulture))
