@@ -89,7 +89,7 @@ Public Class PharmacyStore_ReturnStatement
 
             ' Display document number
             txtDocNo.Value = New PharmacyStoreBLL().GetDocNoForReturnStatement(Session("StoreCounter"))
-            LodTypes()
+            LoadTypes()
             BtnOtherCharges.Visible = True
             BtnAddBatch.Visible = True
 
@@ -510,7 +510,7 @@ Public Class PharmacyStore_ReturnStatement
                 Exit Sub
             End If
 
-            DtblPendingPo = ObjPharmacyStore.GetPendinPO(hidSupplier.Value.Trim, Session("StoreCounter"), "")
+            DtblPendingPo = ObjPharmacyStore.GetPendingPO(hidSupplier.Value.Trim, Session("StoreCounter"), "")
             If DtblPendingPo.Rows.Count > 0 Then
 
                 rptPendingPO.DataSource = DtblPendingPo
@@ -582,7 +582,7 @@ Public Class PharmacyStore_ReturnStatement
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl & "", ex, "", "")
             Exit Sub
         Finally
-            LodTypes()
+            LoadTypes()
 
         End Try
     End Sub
@@ -688,7 +688,7 @@ Public Class PharmacyStore_ReturnStatement
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl & "", ex, "", "")
             Exit Sub
         Finally
-            LodTypes()
+            LoadTypes()
             If hdnfocusid.Value <> "" Then
                 CType(e.Item.FindControl(hdnfocusid.Value.Split("_"c)(1)), HtmlInputText).Focus()
                 _genFun.RunScript(Me, "$('#'+ $('#hdnfocusid').val()).focus();", True)
@@ -710,7 +710,7 @@ Public Class PharmacyStore_ReturnStatement
 
     Protected Sub BtnAddBatch_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAddBatch.ServerClick
         BatchUpdate()
-        LodTypes()
+        LoadTypes()
     End Sub
 
 
@@ -769,7 +769,7 @@ Public Class PharmacyStore_ReturnStatement
             Exit Function
         End Try
     End Function
-    Private Sub LodTypes()
+    Private Sub LoadTypes()
         Dim dtbl As DataTable
         Dim ObjPharmacyStore As PharmacyStoreBLL
         Try
@@ -781,11 +781,11 @@ Public Class PharmacyStore_ReturnStatement
             cmbCharges.DataValueField = "CH_CODE"
             cmbCharges.DataBind()
 
-            Dim dr2 As Integer
-            dr2 = 0
+            Dim rowIndex As Integer
+            rowIndex = 0
             For Each litm As ListItem In cmbCharges.Items
-                litm.Attributes.Add("data-Type", IIf(Not IsDBNull(dtbl.Rows(dr2)("CHC_TYPE")), dtbl.Rows(dr2)("CHC_TYPE"), ""))
-                dr2 += 1
+                litm.Attributes.Add("data-Type", IIf(Not IsDBNull(dtbl.Rows(rowIndex)("CHC_TYPE")), dtbl.Rows(rowIndex)("CHC_TYPE"), ""))
+                rowIndex += 1
             Next
             Dim CmbITem As System.Web.UI.WebControls.ListItem
             CmbITem = New System.Web.UI.WebControls.ListItem("--Select--", "0")
@@ -925,7 +925,7 @@ Public Class PharmacyStore_ReturnStatement
     End Sub
     Protected Sub BtnCancel_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles BtnCancel.ServerClick
         Clear()
-        LodTypes()
+        LoadTypes()
     End Sub
     Protected Sub btnTempDelete_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnTempDelete.ServerClick
         Try

@@ -57,7 +57,7 @@ Namespace Cylaza.Sysatro.CAS.Core
         End Function
 
         ' The supplier's return documents that still have units pending, with their pending quantity.
-        Public Function GetPendinPO(ByVal supplier As String, ByVal store As String, ByVal docNo As String) As DataTable
+        Public Function GetPendingPO(ByVal supplier As String, ByVal store As String, ByVal docNo As String) As DataTable
             Return GetTable("SELECT CASE PR_TYPE WHEN 'R' THEN 'Purchase Return' ELSE 'Expiry Return' END AS TYPE, " &
                             "CASE PR_TYPE WHEN 'E' THEN PR_SLNO END AS PCC_SLNO, CASE PR_TYPE WHEN 'R' THEN PR_SLNO END AS PRC_SLNO, " &
                             "PR_NO, PRD_DATE, SUM(PENDINGQTY) AS qty FROM PENDINGRETURNLINES " &
